@@ -112,6 +112,29 @@ SetDTErrHandler:
 		MsgBox(sMsg)
 	End Sub
 	
+	Private Sub optIncome_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		If optIncome.Checked Then ShowAccounts(0)
+	End Sub
+	
+	Private Sub optExpense_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		If optExpense.Checked Then ShowAccounts(1)
+	End Sub
+	
+	''' <summary>
+	''' Lists the eligible accounts of the type (0 revenue, 1 expense) and shows the first; with
+	''' none the list stays empty.
+	''' </summary>
+	Private Sub ShowAccounts(ByVal iType As Short)
+		Dim sAccts() As String
+		
+		ConfigFormControls()
+		sAccts = GetAccountsToUse(iType, lCustom1, lCustom2, lCustom3, lCustom4)
+		If Not sAccts Is Nothing Then
+			ComboAccts.Items.AddRange(sAccts)
+			ComboAccts.SelectedIndex = 0
+		End If
+	End Sub
+	
 	Private Sub ComboAccts_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboAccts.SelectedIndexChanged
 		lblGetData.Text = ""
 	End Sub

@@ -109,7 +109,6 @@ ErrHandler:
 		DestroyObjects()
 		frmLogon.Show()
 		Me.Close()
-		End
 		
 	End Sub
 End Class

@@ -479,7 +479,8 @@ namespace GetStart_C_Sharp
         {
             // Nulling obj clears only this parameter. Callers' variables still point to the
             // released wrapper and must not be used afterwards.
-            if (obj != null)
+            // Only a COM object has a reference count to release.
+            if (obj != null && Marshal.IsComObject(obj))
             {
                 Marshal.ReleaseComObject(obj);
                 obj = null;
