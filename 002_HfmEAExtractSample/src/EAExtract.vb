@@ -24,7 +24,40 @@ Module EAExtract
     Private oLog As clsLogger
     Private oParams As clsParams
 
-    Private Declare Sub Sleep Lib "Kernel32" (ByVal dwMilliseconds As Integer)
+    ''' <summary>
+    ''' Runs the extract that the parameters file named by the first argument describes, and logs
+    ''' each step. It stops at the first step that fails.
+    ''' </summary>
+    Public Sub Main(ByVal args() As String)
+        Dim bLoaded As Boolean
+        Dim nDim As Integer
+        Dim nIndex As Integer
+        Dim vaMembers As Object
+
+        oLog = New clsLogger
+        oParams = New clsParams
+
+        bLoaded = oParams.LoadParams(args(0))
+        oLog.Initialize(oParams.sLogPath)
+        If Not bLoaded Then
+            oLog.WriteToLog("Unable to load the parameters file " & args(0))
+            Exit Sub
+        End If
+
+        ' Slot 12 holds the parents of dimension 4's members.
+        For nDim = 0 To 12
+            vaMembers = oParams.GetPOVList(nDim)
+            If Not IsNothing(vaMembers) Then
+                For nIndex = 0 To UBound(vaMembers)
+                    If Not SetPOVMemberArrays(nDim, nIndex, vaMembers(nIndex)) Then Exit Sub
+                Next
+            End If
+        Next
+
+        If HFMConnect() Then
+            If StartExtract() Then WaitForCompletion()
+        End If
+    End Sub
 
     ''' <summary>
     ''' Returns True only once the client, session, star schema and metadata objects all exist. A
@@ -172,7 +205,7 @@ ErrHandlerExit:
 
             ' The wait comes before the call, so the first status check is one second after the
             ' loop starts.
-            Sleep(1000)
+            Thread.Sleep(1000)
 
             oLog.WriteToLog("Calling HsvStarSchemaACM::GetAsynchronousTaskStatus...")
 

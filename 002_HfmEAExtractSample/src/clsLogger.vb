@@ -54,5 +54,21 @@ l3:
 		WriteToLog = False
 	End Function
 	
+	''' <summary>
+	''' Closes the log file, if one is open, and releases it and the file system object.
+	''' </summary>
+	Private Sub CloseFile()
+		' It also runs from Finalize, where the file's stream may already be gone.
+		On Error Resume Next
+		
+		If Not logFile Is Nothing Then logFile.Close()
+		logFile = Nothing
+		oFile = Nothing
+	End Sub
+	
+	Protected Overrides Sub Finalize()
+		Class_Terminate_Renamed()
+		MyBase.Finalize()
+	End Sub
 	
 End Class

@@ -34,6 +34,138 @@ Friend Class clsParams
 		GetPOVList = vaPOVParams(nDim)
 	End Function
 	
+	''' <summary>
+	''' Loads the XML parameters file: its Logon, Extract, POV and Log sections. False when the
+	''' file can't be read or a section fails.
+	''' </summary>
+	Public Function LoadParams(ByRef sFilename As String) As Boolean
+		
+		Dim oDoc As MSXML2.DOMDocument
+		Dim oSection As MSXML2.IXMLDOMNode
+		Dim index As Object
+		
+		On Error GoTo 1
+		
+		LoadParams = False
+		oDoc = New MSXML2.DOMDocument
+		oDoc.async = False
+		If Not oDoc.load(sFilename) Then Exit Function
+		For index = 0 To oDoc.documentElement.childNodes.length - 1
+			oSection = oDoc.documentElement.childNodes.item(index)
+			Select Case oSection.nodeName
+				Case "Logon"
+					If Not LoadLogonParams(oSection) Then Exit Function
+				Case "Extract"
+					If Not LoadExtractParams(oSection) Then Exit Function
+				Case "POV"
+					If Not LoadPOVParams(oSection) Then Exit Function
+				Case "Log"
+					If Not LoadLogParams(oSection) Then Exit Function
+			End Select
+		Next 
+		LoadParams = True
+		
+		Exit Function
+1: 
+		
+		LoadParams = False
+	End Function
+	
+	Private Function LoadLogonParams(ByRef oLogonInfo As MSXML2.IXMLDOMNode) As Boolean
+		
+		Dim index As Object
+		
+		On Error GoTo 1
+		
+		LoadLogonParams = False
+		For index = 0 To oLogonInfo.childNodes.length - 1
+			Select Case oLogonInfo.childNodes.item(index).nodeName
+				Case "Server"
+					sServer = oLogonInfo.childNodes.item(index).nodeTypedValue
+				Case "Application"
+					sApplication = oLogonInfo.childNodes.item(index).nodeTypedValue
+				Case "Domain"
+					sDomain = oLogonInfo.childNodes.item(index).nodeTypedValue
+				Case "User"
+					sUser = oLogonInfo.childNodes.item(index).nodeTypedValue
+				Case "Password"
+					sPass = oLogonInfo.childNodes.item(index).nodeTypedValue
+			End Select
+		Next 
+		LoadLogonParams = True
+		
+		Exit Function
+1: 
+		
+		LoadLogonParams = False
+	End Function
+	
+	Private Function LoadExtractParams(ByRef oExtractInfo As MSXML2.IXMLDOMNode) As Boolean
+		
+		Dim index As Object
+		
+		On Error GoTo 1
+		
+		LoadExtractParams = False
+		For index = 0 To oExtractInfo.childNodes.length - 1
+			Select Case oExtractInfo.childNodes.item(index).nodeName
+				Case "DSN"
+					sDSN = oExtractInfo.childNodes.item(index).nodeTypedValue
+				Case "Prefix"
+					sExtractPrefix = oExtractInfo.childNodes.item(index).nodeTypedValue
+			End Select
+		Next 
+		LoadExtractParams = True
+		
+		Exit Function
+1: 
+		
+		LoadExtractParams = False
+	End Function
+	
+	''' <summary>
+	''' Each Member element holds its Dimension, its Label and, for dimension 4, its Parent; the
+	''' members of a dimension are numbered from 0 in the order they come.
+	''' </summary>
+	Private Function LoadPOVParams(ByRef oPOVInfo As MSXML2.IXMLDOMNode) As Boolean
+		
+		Dim index As Object
+		Dim item As Object
+		Dim oMember As MSXML2.IXMLDOMNode
+		Dim nCount(11) As Integer
+		Dim nDim As Integer
+		Dim sLabel As String
+		Dim sParent As String
+		
+		On Error GoTo 1
+		
+		LoadPOVParams = False
+		For index = 0 To oPOVInfo.childNodes.length - 1
+			oMember = oPOVInfo.childNodes.item(index)
+			If oMember.nodeName = "Member" Then
+				sParent = ""
+				For item = 0 To oMember.childNodes.length - 1
+					Select Case oMember.childNodes.item(item).nodeName
+						Case "Dimension"
+							nDim = oMember.childNodes.item(item).nodeTypedValue
+						Case "Label"
+							sLabel = oMember.childNodes.item(item).nodeTypedValue
+						Case "Parent"
+							sParent = oMember.childNodes.item(item).nodeTypedValue
+					End Select
+				Next 
+				If Not SetPOVMemberArrays(nDim, nCount(nDim), sLabel, sParent) Then Exit Function
+				nCount(nDim) = nCount(nDim) + 1
+			End If
+		Next 
+		LoadPOVParams = True
+		
+		Exit Function
+1: 
+		
+		LoadPOVParams = False
+	End Function
+	
 	Private Function LoadLogParams(ByRef oLogInfo As MSXML2.IXMLDOMNode) As Boolean
 		
 		Dim index As Object
