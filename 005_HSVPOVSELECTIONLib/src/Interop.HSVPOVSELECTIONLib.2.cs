@@ -39,6 +39,24 @@ namespace HSVPOVSELECTIONLib {
     }
     
     /// <summary>
+    /// The control's events as .NET events. The runtime hands a handler added on the control to
+    /// the event provider, which advises a sink on the control's connection point for it.
+    /// </summary>
+    [System.Runtime.InteropServices.ComEventInterface(typeof(_IHsvPOVSelectionEvents), typeof(_IHsvPOVSelectionEvents_EventProvider))]
+    [System.Runtime.InteropServices.ComVisible(false)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
+    public interface _IHsvPOVSelectionEvents_Event {
+        
+        event _IHsvPOVSelectionEvents_DimensionWasSelectedEventHandler DimensionWasSelected;
+        
+        event _IHsvPOVSelectionEvents_SelectionChangedEventHandler SelectionChanged;
+        
+        event _IHsvPOVSelectionEvents_CheckBoxChangedEventHandler CheckBoxChanged;
+        
+        event _IHsvPOVSelectionEvents_MultiCheckBoxChangedEventHandler MultiCheckBoxChanged;
+    }
+    
+    /// <summary>
     /// Hidden from COM because these delegates exist only for .NET handlers; their parameter lists
     /// must match the interface methods.
     /// </summary>

@@ -180,6 +180,16 @@ namespace HSVPOVSELECTIONLib {
     }
     
     /// <summary>
+    /// The control's coclass interface: its methods and its events. It shares IHsvPOVSelection's
+    /// Guid, and new on it creates an HsvPOVSelectionClass.
+    /// </summary>
+    [ComImport()]
+    [Guid("F7C2BBAE-7519-11D3-B537-006008B6FD2D")]
+    [CoClass(typeof(HsvPOVSelectionClass))]
+    public interface HsvPOVSelection : IHsvPOVSelection, _IHsvPOVSelectionEvents_Event {
+    }
+    
+    /// <summary>
     /// The string lists event interface names, each ended by a null, with an extra null closing the
     /// list. It is what lets .NET code subscribe to this object's events. FCanCreate allows
     /// instances to be made directly with new.
@@ -274,5 +284,17 @@ namespace HSVPOVSELECTIONLib {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(20)]
         public virtual extern void SetResourceAndLanguage([In()][MarshalAs(UnmanagedType.IUnknown)] object pIUnkHsvResourceManager, [In()] int lHFMLanguage);
+        
+        /// <summary>
+        /// The events, which the runtime routes through the event provider that
+        /// _IHsvPOVSelectionEvents_Event names.
+        /// </summary>
+        public virtual extern event _IHsvPOVSelectionEvents_DimensionWasSelectedEventHandler DimensionWasSelected;
+        
+        public virtual extern event _IHsvPOVSelectionEvents_SelectionChangedEventHandler SelectionChanged;
+        
+        public virtual extern event _IHsvPOVSelectionEvents_CheckBoxChangedEventHandler CheckBoxChanged;
+        
+        public virtual extern event _IHsvPOVSelectionEvents_MultiCheckBoxChangedEventHandler MultiCheckBoxChanged;
     }
 }
