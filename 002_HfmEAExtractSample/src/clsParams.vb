@@ -143,6 +143,7 @@ Friend Class clsParams
 		For index = 0 To oPOVInfo.childNodes.length - 1
 			oMember = oPOVInfo.childNodes.item(index)
 			If oMember.nodeName = "Member" Then
+				sLabel = ""
 				sParent = ""
 				For item = 0 To oMember.childNodes.length - 1
 					Select Case oMember.childNodes.item(item).nodeName
