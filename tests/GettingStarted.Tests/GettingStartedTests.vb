@@ -12,6 +12,21 @@ Public Class GettingStartedTests
         getStart.g_sPassword = sPassword
     End Sub
 
+    ''' <summary>
+    ''' Open Application, connected to the first cluster, as the logon shows it.
+    ''' </summary>
+    Private Shared Function ConnectAs(ByVal sPassword As String) As frmOpenApp
+        LogOn(sPassword)
+        ConnectAs = GettingStarted.My.Forms.frmOpenApp
+        ConnectAs.Show()
+        ConnectAs.cmbConnectServer.PerformClick()
+    End Function
+
+    Private Shared Function OpenTheDataWindow() As frmData
+        ConnectAs("password").OpenApp.PerformClick()
+        Return GettingStarted.My.Forms.frmData
+    End Function
+
     <Fact>
     Public Sub LogonOkKeepsTheLogonAndShowsOpenApplicationAndExitCloses()
         Dim oLogon As frmLogon = GettingStarted.My.Forms.frmLogon
@@ -53,10 +68,7 @@ Public Class GettingStartedTests
     <Fact>
     Public Sub AWrongPasswordShowsTheErrorAndGoesBackToLogon()
         Dim sShown As New List(Of String)
-        LogOn("wrong")
-        Dim oOpenApp As frmOpenApp = GettingStarted.My.Forms.frmOpenApp
-        oOpenApp.Show()
-        oOpenApp.cmbConnectServer.PerformClick()
+        Dim oOpenApp As frmOpenApp = ConnectAs("wrong")
 
         Ui.AnswerMessageBox(DialogResult.OK, sShown)
         oOpenApp.OpenApp.PerformClick()
@@ -72,12 +84,7 @@ Public Class GettingStartedTests
     <Fact>
     Public Sub DataListsEligibleAccountsAndGetsAndSetsACell()
         Dim sShown As New List(Of String)
-        LogOn("password")
-        Dim oOpenApp As frmOpenApp = GettingStarted.My.Forms.frmOpenApp
-        oOpenApp.Show()
-        oOpenApp.cmbConnectServer.PerformClick()
-        oOpenApp.OpenApp.PerformClick()
-        Dim oData As frmData = GettingStarted.My.Forms.frmData
+        Dim oData As frmData = OpenTheDataWindow()
 
         oData.optExpense.Checked = True
         Assert.Equal({"Salaries", "Rent"}, oData.ComboAccts.Items.Cast(Of String)())
@@ -106,12 +113,7 @@ Public Class GettingStartedTests
 
     <Fact>
     Public Sub AccountFilterSkipsAccountsNotValidForTheCustomMembers()
-        LogOn("password")
-        Dim oOpenApp As frmOpenApp = GettingStarted.My.Forms.frmOpenApp
-        oOpenApp.Show()
-        oOpenApp.cmbConnectServer.PerformClick()
-        oOpenApp.OpenApp.PerformClick()
-        Dim oData As frmData = GettingStarted.My.Forms.frmData
+        Dim oData As frmData = OpenTheDataWindow()
 
         ' Royalties is valid for Custom1 Golf (id 1) alone, so only then is it listed.
         Assert.DoesNotContain("Royalties", oData.GetAccountsToUse(0, 0, 0, 0, 0))
