@@ -20,8 +20,14 @@ Public Class EAExtractTests
         Environment.CurrentDirectory = sStartFolder
     End Sub
 
+    ''' <summary>
+    ''' A log of its own for each run: a run's logger keeps its file open until it is collected.
+    ''' </summary>
+    Private sLogFile As String
+
     Private Function WriteParams(ByVal sPassword As String, ByVal sDSN As String, ByVal sPrefix As String) As String
         Dim sFile As String = Path.Combine(sFolder, "params.xml")
+        sLogFile = Path.Combine(sFolder, Path.GetRandomFileName() & ".log")
         File.WriteAllText(sFile,
             "<Params>" &
             "<Logon><Server>Cluster1</Server><Application>Comma</Application><Domain>corp</Domain>" &
@@ -34,14 +40,14 @@ Public Class EAExtractTests
             "<Member><Dimension>4</Dimension><Label>West</Label><Parent>Group</Parent></Member>" &
             "<Member><Dimension>6</Dimension><Label>Sales</Label></Member>" &
             "</POV>" &
-            "<Log><LogPath>" & Path.Combine(sFolder, "extract.log") & "</LogPath></Log>" &
+            "<Log><LogPath>" & sLogFile & "</LogPath></Log>" &
             "</Params>")
         Return sFile
     End Function
 
     Private Function RunExtract(ByVal sPassword As String, ByVal sDSN As String, ByVal sPrefix As String) As String()
         EAExtract.Main({WriteParams(sPassword, sDSN, sPrefix)})
-        Return File.ReadAllLines(Path.Combine(sFolder, "extract.log"))
+        Return File.ReadAllLines(sLogFile)
     End Function
 
     <Fact>
@@ -82,7 +88,7 @@ Public Class EAExtractTests
         Dim oParams As New clsParams
 
         Assert.True(oParams.LoadParams(WriteParams("password", "Star", "T1")))
-        Assert.Equal({"Cluster1", "Comma", "corp", "admin", "password", "Star", "T1", Path.Combine(sFolder, "extract.log")},
+        Assert.Equal({"Cluster1", "Comma", "corp", "admin", "password", "Star", "T1", sLogFile},
                      {oParams.sServer, oParams.sApplication, oParams.sDomain, oParams.sUser, oParams.sPass, oParams.sDSN, oParams.sExtractPrefix, oParams.sLogPath})
         Assert.Equal({"January", "February"}, oParams.GetPOVList(2))
         Assert.Equal({"West"}, oParams.GetPOVList(4))
