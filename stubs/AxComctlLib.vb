@@ -1,5 +1,6 @@
 ' Stand-in for the ActiveX progress bar AxComctlLib.AxProgressBar, which Mono can't host: the
-' Windows Forms ProgressBar with the members that frmProgress uses.
+' Windows Forms ProgressBar with the members that frmProgress uses. As in the ActiveX bar, Max must
+' exceed Min: setting either otherwise raises error 380 (invalid property value).
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
@@ -19,6 +20,7 @@ Namespace AxComctlLib
                 Return Minimum
             End Get
             Set(ByVal value As Single)
+                If value >= Maximum Then Err.Raise(380)
                 Minimum = CInt(value)
             End Set
         End Property
@@ -28,6 +30,7 @@ Namespace AxComctlLib
                 Return Maximum
             End Get
             Set(ByVal value As Single)
+                If value <= Minimum Then Err.Raise(380)
                 Maximum = CInt(value)
             End Set
         End Property

@@ -21,7 +21,7 @@ Friend Class frmMain
 		On Error GoTo PROC_ERR
 		
 		cClient = New HSXCLIENTLib.HsxClient
-		cClient.SetLogonInfoSSO(Trim(txtDomain.Text), Trim(txtUser.Text), "", Trim(txtPassword.Text))
+		cClient.SetLogonInfoSSO(Trim(txtDomain.Text), Trim(txtUser.Text), "", txtPassword.Text)
 		cClient.OpenApplication(Trim(txtCluster.Text), "", Trim(txtApplication.Text), cServer, cSession)
 		
 		oStarSchema = cSession.CreateObject("HSVSTARSCHEMAACMLib.HsvStarSchemaACM")

@@ -4,8 +4,8 @@ Friend Class frmProgress
 	Inherits System.Windows.Forms.Form
 	
 	''' <summary>
-	''' True from Load until a completed status is polled; decides whether the button cancels or
-	''' closes.
+	''' True from Load until a completed or cancelled status is polled; decides whether the button
+	''' cancels or closes.
 	''' </summary>
 	Private g_bStillRunning As Boolean
 	
@@ -45,6 +45,8 @@ PROC_ERR:
 		
 		' If we get here, then we should still have a reference to IHsvStarSchemaACM; test this
 		If frmMain.oStarSchema Is Nothing Then
+			' The designer enables the timer; with no task to poll it is stopped.
+			Timer1.Enabled = False
 			Err.Raise(Number:=100, Description:="IHsvStarSchemaACM object reference lost!")
 		Else
 			' This poll interval replaces the 1000 ms set in the designer.
@@ -77,8 +79,9 @@ PROC_ERR:
 		
 		wndProgress.Min = 0
 		' Max is set before Value so that the current count is checked against this poll's range,
-		' not the previous one.
-		wndProgress.Max = nTotalRecords
+		' not the previous one. The bar's Max must exceed its Min, so a total of zero (a task not
+		' yet counted) leaves it as it is.
+		If nTotalRecords > 0 Then wndProgress.Max = nTotalRecords
 		wndProgress.Value = nCurRecord
 		
 		'one of the following
@@ -111,6 +114,8 @@ PROC_ERR:
 				nCurRecord = nTotalRecords
 			Case HSVSTARSCHEMAACMLib.EA_TASK_STATUS_FLAGS.STF_TASK_CANCELED
 				lblTask.Text = "Export cancelled."
+				g_bStillRunning = False
+				Timer1.Enabled = False
 			Case Else
 				lblTask.Text = "Unknown Processing State."
 		End Select

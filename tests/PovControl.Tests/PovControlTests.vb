@@ -98,16 +98,25 @@ Public Class PovControlTests
         Ui.WhenShown(Function(f) ProgressAt(f, "Export Complete.") IsNot Nothing, Sub(f) CType(f, frmProgress).cmdClose.PerformClick())
         oMain.cmdExtract.PerformClick()
 
-        ' The same star schema object, now extracting a scenario that the application lacks.
+        ' The same star schema object, now extracting a scenario that the application lacks: no
+        ' records, so every poll reports a total of zero.
         oMain.oStarSchema.CreateStarSchema("Star", "PC", 0, 0, True, {"Forecast"}, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+        Dim oProgress As New frmProgress
+        ' Ends at the task's end, or at the first error box (answered, then the window closed).
         Ui.WhenShown(
-            Function(f) ProgressAt(f, "Export Completed") IsNot Nothing,
+            Function(f) ProgressAt(f, "Export Completed") IsNot Nothing OrElse f.GetType().Name = "MessageBoxForm",
             Sub(f)
-                Dim oProgress As frmProgress = CType(f, frmProgress)
                 sEnd = oProgress.lblTask.Text & " " & oProgress.cmdClose.Text
-                oProgress.Close()
+                oProgress.Timer1.Enabled = False
+                If f Is oProgress Then
+                    oProgress.Close()
+                Else
+                    f.Owner = Nothing
+                    f.DialogResult = DialogResult.OK
+                    Ui.WhenShown(Function(g) g Is oProgress, Sub(g) g.Close())
+                End If
             End Sub)
-        Call New frmProgress().ShowDialog()
+        oProgress.ShowDialog()
 
         Assert.Equal("Export Completed with Errors. Error number: -2147467259 Close", sEnd)
     End Sub
