@@ -52,14 +52,13 @@ Friend Class frmData
 		
 		Dim cData As HSVDATALib.HsvData
 		Dim dData As Double
-		Dim lIndex As Short
+		Dim lIndex As Integer
 		Dim lStatus As Integer
 		Dim sMsg As String
 		
 		cData = getStart.g_cSession.Data
 		With cData
-			' Dimension 6 is the dimension GetAccountsToUse lists accounts from. lIndex is Short,
-			' so an ID above 32767 overflows and lands in the error handler.
+			' Dimension 6 is the dimension GetAccountsToUse lists accounts from.
 			lIndex = GetMemberID(6, Trim(ComboAccts.Text))
 			
 			'ex:  .GetCell (Scenario, Year, Period, View, Entity, _
@@ -83,7 +82,7 @@ GetDataErrHandler:
 		On Error GoTo SetDTErrHandler
 		Dim cData As HSVDATALib.HsvData
 		Dim dData As Double
-		Dim lIndex As Short
+		Dim lIndex As Integer
 		Dim lStatus As Integer
 		Dim sMsg As String
 		
@@ -110,6 +109,14 @@ SetDTErrHandler:
 		sMsg = "An error occurred while attempting to set data." & vbCrLf & vbCrLf
 		sMsg = sMsg & "Error number: " & Hex(Err.Number)
 		MsgBox(sMsg)
+	End Sub
+	
+	''' <summary>
+	''' Closed while the Logon form is hidden (by its title bar), it closes that form as well, which
+	''' ends the program.
+	''' </summary>
+	Private Sub frmData_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+		If Not frmLogon.Visible Then frmLogon.Close()
 	End Sub
 	
 	Private Sub optIncome_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

@@ -17,7 +17,7 @@ Friend Class frmLogon
 		
 		g_sDomain = Trim(txtDomain.Text)
 		g_sUser = Trim(txtUserName.Text)
-		g_sPassword = Trim(txtPassword.Text)
+		g_sPassword = txtPassword.Text
 		My.Forms.frmOpenApp.Show()
 		' Hidden, not closed: this is the form passed to Application.Run, so closing it would end
 		' the application.

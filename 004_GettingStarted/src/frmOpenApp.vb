@@ -39,7 +39,8 @@ Friend Class frmOpenApp
 		' Application.
 		cServer = cClient.GetServerOnCluster(comboServers.Text)
 		cServer.EnumDataSources(sClusterDescs, sDataSources, sEntityDetailDesc, sEntityDimDesc)
-		' If no array comes back, the application list is left unchanged.
+		' The list holds this cluster's applications alone; if no array comes back it stays empty.
+		ComboApps.Items.Clear()
 		If IsArray(sDataSources) Then
 			For Counter = LBound(sDataSources) To UBound(sDataSources)
 				ComboApps.Items.Add(sDataSources(Counter))
@@ -58,6 +59,14 @@ ErrHandler:
 		MsgBox(sError)
 	End Sub
 
+	''' <summary>
+	''' Closed with neither Logon nor the data window shown (by its title bar), it closes the hidden
+	''' Logon form as well, which ends the program.
+	''' </summary>
+	Private Sub frmOpenApp_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+		If Not frmLogon.Visible And Not frmData.Visible Then frmLogon.Close()
+	End Sub
+	
 	Private Sub frmOpenApp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		On Error GoTo ErrHandler
 		Dim sError As String

@@ -39,8 +39,11 @@ Public Class GettingStartedTests
         Assert.Equal({"corp", "admin", "password"}, {getStart.g_sDomain, getStart.g_sUser, getStart.g_sPassword})
         Assert.False(oLogon.Visible)
         Assert.True(GettingStarted.My.Forms.frmOpenApp.Visible)
+        ' Closing Open Application (as by its title bar) closes the hidden Logon, ending the program.
         GettingStarted.My.Forms.frmOpenApp.Close()
+        Assert.True(oLogon.IsDisposed)
 
+        oLogon = GettingStarted.My.Forms.frmLogon
         oLogon.Show()
         oLogon.cmbCancel.PerformClick()
         Assert.True(oLogon.IsDisposed)
