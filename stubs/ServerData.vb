@@ -29,7 +29,7 @@ Friend Module ServerData
             Dim sFields() As String = sLine.Split("|"c)
             Select Case sFields(0)
                 Case "cluster"
-                    Clusters(sFields(1)) = sFields(2).Split(","c)
+                    Clusters(sFields(1)) = sFields(2).Split({","c}, StringSplitOptions.RemoveEmptyEntries)
                 Case "user"
                     Users(sFields(1)) = sFields(2)
                 Case "dimension"

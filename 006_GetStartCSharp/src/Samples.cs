@@ -383,6 +383,8 @@ namespace GetStart_C_Sharp
 
 
             string tmpStr;
+            // The file is closed however the loop ends, an exception included.
+            using (sw)
             do
             {
                 tmpStr = sw.ReadLine();
@@ -466,8 +468,6 @@ namespace GetStart_C_Sharp
                 }
             }
             while (tmpStr != null);
-
-            sw.Close();
         }
         #endregion
 

@@ -75,8 +75,9 @@ namespace GetStart_C_Sharp
                 comboApps.Items.Add(sDst);
             }
 
-            // Throws if the chosen cluster has no applications.
-            comboApps.Text = comboApps.Items[0].ToString();
+            // A cluster with no applications leaves the list empty.
+            if (comboApps.Items.Count > 0)
+                comboApps.Text = comboApps.Items[0].ToString();
     
             this.Cursor = Cursors.Default;
 

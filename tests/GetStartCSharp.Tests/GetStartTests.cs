@@ -45,7 +45,7 @@ namespace GetStart_C_Sharp.Tests
             });
             Ui.Find<Button>(logon, "cmbOk").PerformClick();
 
-            Assert.Equal(new[] { "Cluster1", "Cluster2" }, clusters);
+            Assert.Equal(new[] { "Cluster1", "Cluster2", "Cluster3" }, clusters);
             Assert.True(logon.IsDisposed);
 
             logon = new frmLogon();
@@ -66,6 +66,10 @@ namespace GetStart_C_Sharp.Tests
             Assert.Equal(new[] { "Comma", "Sample" }, apps.Items.Cast<string>());
             clusters.SelectedItem = "Cluster2";
             Assert.Equal(new[] { "Demo" }, apps.Items.Cast<string>());
+            // A cluster with no applications: an empty list, and the cursor back to default.
+            clusters.SelectedItem = "Cluster3";
+            Assert.Empty(apps.Items);
+            Assert.Equal(Cursors.Default, openApp.Cursor);
 
             clusters.SelectedItem = "Cluster1";
             apps.Text = "Comma";

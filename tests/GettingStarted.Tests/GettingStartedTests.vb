@@ -54,7 +54,7 @@ Public Class GettingStartedTests
         LogOn("password")
         Dim oOpenApp As frmOpenApp = GettingStarted.My.Forms.frmOpenApp
         oOpenApp.Show()
-        Assert.Equal({"Cluster1", "Cluster2"}, oOpenApp.comboServers.Items.Cast(Of String)())
+        Assert.Equal({"Cluster1", "Cluster2", "Cluster3"}, oOpenApp.comboServers.Items.Cast(Of String)())
         Assert.Equal("Cluster1", oOpenApp.comboServers.Text)
 
         oOpenApp.cmbConnectServer.PerformClick()
