@@ -45,8 +45,8 @@ Friend Class frmOpenApp
 			For Counter = LBound(sDataSources) To UBound(sDataSources)
 				ComboApps.Items.Add(sDataSources(Counter))
 			Next Counter
-			' The list is sorted, so this selects the alphabetically first application.
-			ComboApps.Text = VB6.GetItemString(ComboApps, 0)
+			' The list is sorted, so this selects the alphabetically first application, if any.
+			If ComboApps.Items.Count > 0 Then ComboApps.Text = VB6.GetItemString(ComboApps, 0)
 			ComboApps.Enabled = True
 		End If
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -59,6 +59,26 @@ Public Class GettingStartedTests
 
         oOpenApp.cmbConnectServer.PerformClick()
         Assert.Equal({"Comma", "Sample"}, oOpenApp.ComboApps.Items.Cast(Of String)())
+
+        ' A cluster with no applications empties the list, with no error box (one would be
+        ' answered); connecting back lists each application once.
+        Dim sShown As New List(Of String)
+        Dim bDone As Boolean
+        Ui.WhenShown(Function(f) bDone OrElse f.GetType().Name = "MessageBoxForm",
+            Sub(f)
+                If bDone Then Return
+                sShown.Add(f.Text)
+                f.Owner = Nothing
+                f.DialogResult = DialogResult.OK
+            End Sub)
+        oOpenApp.comboServers.SelectedItem = "Cluster3"
+        oOpenApp.cmbConnectServer.PerformClick()
+        bDone = True
+        Assert.Empty(oOpenApp.ComboApps.Items)
+        Assert.Empty(sShown)
+        oOpenApp.comboServers.SelectedItem = "Cluster1"
+        oOpenApp.cmbConnectServer.PerformClick()
+        Assert.Equal({"Comma", "Sample"}, oOpenApp.ComboApps.Items.Cast(Of String)())
         Assert.Equal("Comma", oOpenApp.ComboApps.Text)
 
         oOpenApp.OpenApp.PerformClick()
