@@ -26,14 +26,22 @@ Friend Module Ui
     ''' Answers the next message box with the button; its text goes to sText.
     ''' </summary>
     Friend Sub AnswerMessageBox(ByVal answer As DialogResult, ByVal sText As List(Of String))
-        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
-            Sub(f)
-                sText.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                ' Freed from its owner now: Mono's finalizer of a box still owned by a form whose
-                ' fonts are gone crashes the process.
-                f.Owner = Nothing
-                f.DialogResult = answer
-            End Sub)
+        WhenShown(AddressOf IsMessageBox, Sub(f) AnswerBox(f, answer, sText))
+    End Sub
+
+    Friend Function IsMessageBox(ByVal oForm As Form) As Boolean
+        Return oForm.GetType().Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>
+    ''' Answers the message box that is up with the button; its text goes to sText.
+    ''' </summary>
+    Friend Sub AnswerBox(ByVal oBox As Form, ByVal answer As DialogResult, ByVal sText As List(Of String))
+        sText.Add(CStr(oBox.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oBox)))
+        ' Freed from its owner now: Mono's finalizer of a box still owned by a form whose fonts are
+        ' gone crashes the process.
+        oBox.Owner = Nothing
+        oBox.DialogResult = answer
     End Sub
 
 End Module

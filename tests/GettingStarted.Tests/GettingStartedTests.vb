@@ -64,12 +64,9 @@ Public Class GettingStartedTests
         ' answered); connecting back lists each application once.
         Dim sShown As New List(Of String)
         Dim bDone As Boolean
-        Ui.WhenShown(Function(f) bDone OrElse f.GetType().Name = "MessageBoxForm",
+        Ui.WhenShown(Function(f) bDone OrElse Ui.IsMessageBox(f),
             Sub(f)
-                If bDone Then Return
-                sShown.Add(f.Text)
-                f.Owner = Nothing
-                f.DialogResult = DialogResult.OK
+                If Not bDone Then Ui.AnswerBox(f, DialogResult.OK, sShown)
             End Sub)
         oOpenApp.comboServers.SelectedItem = "Cluster3"
         oOpenApp.cmbConnectServer.PerformClick()

@@ -104,15 +104,14 @@ Public Class PovControlTests
         Dim oProgress As New frmProgress
         ' Ends at the task's end, or at the first error box (answered, then the window closed).
         Ui.WhenShown(
-            Function(f) ProgressAt(f, "Export Completed") IsNot Nothing OrElse f.GetType().Name = "MessageBoxForm",
+            Function(f) ProgressAt(f, "Export Completed") IsNot Nothing OrElse Ui.IsMessageBox(f),
             Sub(f)
                 sEnd = oProgress.lblTask.Text & " " & oProgress.cmdClose.Text
                 oProgress.Timer1.Enabled = False
                 If f Is oProgress Then
                     oProgress.Close()
                 Else
-                    f.Owner = Nothing
-                    f.DialogResult = DialogResult.OK
+                    Ui.AnswerBox(f, DialogResult.OK, New List(Of String))
                     Ui.WhenShown(Function(g) g Is oProgress, Sub(g) g.Close())
                 End If
             End Sub)
