@@ -28,27 +28,27 @@ namespace HSVPOVSELECTIONLib {
         /// </summary>
         public int m_dwCookie;
         
-        public void DimensionWasSelected(int a) {
+        public void DimensionWasSelected(int lDim) {
             if ((this.m_DimensionWasSelectedDelegate != null)) {
-                this.m_DimensionWasSelectedDelegate(a);
+                this.m_DimensionWasSelectedDelegate(lDim);
             }
         }
         
-        public void SelectionChanged(int a, int b, int c, int d, int e) {
+        public void SelectionChanged(int lDim, int lPrevItemID, int lPrevParentID, int lNewItemID, int lNewParentID) {
             if ((this.m_SelectionChangedDelegate != null)) {
-                this.m_SelectionChangedDelegate(a, b, c, d, e);
+                this.m_SelectionChangedDelegate(lDim, lPrevItemID, lPrevParentID, lNewItemID, lNewParentID);
             }
         }
         
-        public void CheckBoxChanged(int a, int b, int c, bool d) {
+        public void CheckBoxChanged(int lDim, int lItemID, int lParentID, bool bNewCheckState) {
             if ((this.m_CheckBoxChangedDelegate != null)) {
-                this.m_CheckBoxChangedDelegate(a, b, c, d);
+                this.m_CheckBoxChangedDelegate(lDim, lItemID, lParentID, bNewCheckState);
             }
         }
         
-        public void MultiCheckBoxChanged(int a, bool b) {
+        public void MultiCheckBoxChanged(int lDim, bool bNewCheckState) {
             if ((this.m_MultiCheckBoxChangedDelegate != null)) {
-                this.m_MultiCheckBoxChangedDelegate(a, b);
+                this.m_MultiCheckBoxChangedDelegate(lDim, bNewCheckState);
             }
         }
         

@@ -20,14 +20,9 @@ namespace HSVPOVSELECTIONLib
         /// </summary>
         private void Init()
         {
-            IConnectionPoint pCP = null;
-            Guid tmp = new Guid(new byte[] {
-                0xb0, 0xbb, 0xc2, 0xf7, 0x19, 0x75, 0xd3, 0x11, 0xb5, 0x37, 0, 
-                0x60, 8, 0xb6, 0xfd, 0x2d});
-            // Asks the control for the connection point of the event interface whose IID is built
-            // above.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint) pCP;
+            Guid iid = typeof(_IHsvPOVSelectionEvents).GUID;
+            // Asks the control for the connection point of the event interface.
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out this.m_ConnectionPoint);
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
