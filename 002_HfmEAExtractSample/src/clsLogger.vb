@@ -11,45 +11,45 @@ Partial Friend Class clsLogger
 	
 	Public Function Initialize(ByRef sFilename As String) As Boolean
 		' Any error yields False instead of raising.
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		Initialize = False
 		CloseFile()
 		
 		oFile = CreateObject("Scripting.FileSystemObject")
-		If oFile Is Nothing Then GoTo l3
+		If oFile Is Nothing Then GoTo Failed
 		' Passing True overwrites any existing file, so each run starts a fresh log.
 		logFile = oFile.CreateTextFile(sFilename, True)
-		If logFile Is Nothing Then GoTo l2
+		If logFile Is Nothing Then GoTo ReleaseObjects
 		Initialize = True
 		
 		Exit Function
-l2: 
+ReleaseObjects: 
 		
 		oFile = Nothing
 		logFile = Nothing
-l3: 
+Failed: 
 		Initialize = False
 		Exit Function
-1: 
+ErrHandler: 
 		
 		Initialize = False
 	End Function
 	
 	Public Function WriteToLog(ByRef sText As String) As Boolean
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		WriteToLog = False
 		' Writes are dropped and False returned until Initialize has succeeded.
-		If logFile Is Nothing Then GoTo l3
+		If logFile Is Nothing Then GoTo Failed
 		logFile.WriteLine(sText)
 		WriteToLog = True
 		
 		Exit Function
-l3: 
+Failed: 
 		WriteToLog = False
 		Exit Function
-1: 
+ErrHandler: 
 		
 		WriteToLog = False
 	End Function

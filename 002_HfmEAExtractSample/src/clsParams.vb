@@ -44,7 +44,7 @@ Friend Class clsParams
 		Dim oSection As MSXML2.IXMLDOMNode
 		Dim index As Object
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		LoadParams = False
 		oDoc = New MSXML2.DOMDocument
@@ -66,7 +66,7 @@ Friend Class clsParams
 		LoadParams = True
 		
 		Exit Function
-1: 
+ErrHandler: 
 		
 		LoadParams = False
 	End Function
@@ -75,7 +75,7 @@ Friend Class clsParams
 		
 		Dim index As Object
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		LoadLogonParams = False
 		For index = 0 To oLogonInfo.childNodes.length - 1
@@ -95,7 +95,7 @@ Friend Class clsParams
 		LoadLogonParams = True
 		
 		Exit Function
-1: 
+ErrHandler: 
 		
 		LoadLogonParams = False
 	End Function
@@ -104,7 +104,7 @@ Friend Class clsParams
 		
 		Dim index As Object
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		LoadExtractParams = False
 		For index = 0 To oExtractInfo.childNodes.length - 1
@@ -118,7 +118,7 @@ Friend Class clsParams
 		LoadExtractParams = True
 		
 		Exit Function
-1: 
+ErrHandler: 
 		
 		LoadExtractParams = False
 	End Function
@@ -137,7 +137,7 @@ Friend Class clsParams
 		Dim sLabel As String
 		Dim sParent As String
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		LoadPOVParams = False
 		For index = 0 To oPOVInfo.childNodes.length - 1
@@ -162,7 +162,7 @@ Friend Class clsParams
 		LoadPOVParams = True
 		
 		Exit Function
-1: 
+ErrHandler: 
 		
 		LoadPOVParams = False
 	End Function
@@ -171,7 +171,7 @@ Friend Class clsParams
 		
 		Dim index As Object
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		LoadLogParams = False
 		For index = 0 To oLogInfo.childNodes.length - 1
@@ -185,7 +185,7 @@ Friend Class clsParams
 		LoadLogParams = True
 		
 		Exit Function
-1: 
+ErrHandler: 
 		
 		LoadLogParams = False
 	End Function
@@ -195,7 +195,7 @@ Friend Class clsParams
 		Dim vaTempLabel As Object
 		Dim vaTempParent As Object
 		
-		On Error GoTo 1
+		On Error GoTo ErrHandler
 		
 		SetPOVMemberArrays = False
 		
@@ -238,7 +238,7 @@ Friend Class clsParams
 		End If
 		
 		Exit Function
-1: 
+ErrHandler: 
 		SetPOVMemberArrays = False
 		MsgBox(Err.Description)
 		
