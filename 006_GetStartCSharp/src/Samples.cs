@@ -88,9 +88,7 @@ namespace GetStart_C_Sharp
             {
                 // The names come back untyped, and callers cast them to Array.
                 oClient = new HsxClientClass();
-                object vClusterNames = oClient.EnumRegisteredClusterNames();
-
-                return vClusterNames;
+                return oClient.EnumRegisteredClusterNames();
             }
             finally
             {
@@ -191,8 +189,7 @@ namespace GetStart_C_Sharp
                 // throws.
                 oMetadata = (HsvMetadata)_oHsvSession.Metadata;
                 oTreeInfo = (IHsvTreeInfo)(oMetadata.get_Dimension(shDimId));
-                int iMember = oTreeInfo.GetItemID(sLabel);
-                return iMember;
+                return oTreeInfo.GetItemID(sLabel);
             }
             finally
             {   //  Ensure COM object reference is released.
@@ -219,7 +216,7 @@ namespace GetStart_C_Sharp
             HsvAccounts oAccounts = null;
             object vBaseMembers;
             short shType;
-            bool bExpense, bCust1, bCust2, bCust3, bCust4;
+            bool bUsesLineItems, bCust1, bCust2, bCust3, bCust4;
             string sLabel;
             
             ArrayList resultModel = new ArrayList();
@@ -242,10 +239,8 @@ namespace GetStart_C_Sharp
                     int memberId = (int)(vIds.GetValue(i));
 
                     //  Don't bother with accounts that use line items.
-                    oAccounts.UsesLineItems(memberId, out bExpense);
-                    // bExpense holds the line-item flag here. Accounts that use line items are
-                    // skipped.
-                    if (!bExpense)
+                    oAccounts.UsesLineItems(memberId, out bUsesLineItems);
+                    if (!bUsesLineItems)
                     {
                         //  Only concerned with accounts have all custom dimensions used.
                         oMetadata.IsCustomMemberValidForAccount(8, _nCustom1, memberId, out bCust1);
@@ -379,22 +374,22 @@ namespace GetStart_C_Sharp
 
             FileInfo fileLocation = new FileInfo(path + fileName);
             // Throws if members.txt is absent from the startup folder.
-            StreamReader sw = fileLocation.OpenText();
+            StreamReader sr = fileLocation.OpenText();
 
 
-            string tmpStr;
+            string sLine;
             // The file is closed however the loop ends, an exception included.
-            using (sw)
+            using (sr)
             do
             {
-                tmpStr = sw.ReadLine();
-                if (tmpStr == null)
+                sLine = sr.ReadLine();
+                if (sLine == null)
                     break;
 
                 //get dimension name and member label separated with ','
                 string[] dimAndMem;
                 // A known dimension name with no comma throws when dimAndMem[1] is read.
-                dimAndMem = tmpStr.Split(',');
+                dimAndMem = sLine.Split(',');
 
                 // The dimension names must match exactly, including case.
                 switch (dimAndMem[0].Trim())
@@ -467,7 +462,7 @@ namespace GetStart_C_Sharp
 
                 }
             }
-            while (tmpStr != null);
+            while (sLine != null);
         }
         #endregion
 

@@ -28,8 +28,8 @@ namespace GetStart_C_Sharp
             // before the next dialog runs.
             this.Hide();
         
-            frmOpenApp fromOpenApp = new frmOpenApp();
-            fromOpenApp.ShowDialog();
+            frmOpenApp frmOpenApp = new frmOpenApp();
+            frmOpenApp.ShowDialog();
             Close();
         }
 

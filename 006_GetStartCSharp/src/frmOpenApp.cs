@@ -49,7 +49,7 @@ namespace GetStart_C_Sharp
             // list.
             for (int i = vIds.GetLowerBound(0); i <= vIds.GetUpperBound(0); i++)
             {
-                String sDst = (String)vIds.GetValue(i).ToString();
+                String sDst = vIds.GetValue(i).ToString();
                 comboClusters.Items.Add(sDst);
             }
             //append first item to combo box
@@ -71,7 +71,7 @@ namespace GetStart_C_Sharp
 
             for (int i = vIds.GetLowerBound(0); i <= vIds.GetUpperBound(0); i++)
             {
-                String sDst = (String)vIds.GetValue(i).ToString();
+                String sDst = vIds.GetValue(i).ToString();
                 comboApps.Items.Add(sDst);
             }
 
